@@ -45,6 +45,7 @@ Public Class frmSettings
 
         If drResult = Windows.Forms.DialogResult.OK Then
             _oGDocUpload = frmDirectory.oGDocUpload
+            txtDir.Text = oGDocUpload.DirectoryDescription
         End If
 
     End Sub
