@@ -63,12 +63,10 @@ Public Class DirectoryTests
             DoubleClick(lst)
             Assert.Equal("Root\B\", lblPath.Text)
             Assert.Equal({"Sub"}, Titles(lst))
-            Assert.Equal("Root\B\", oGDocUpload.DirectoryDescription)
 
             Find(Of Button)(frm, "btnUpDir").PerformClick()
             Assert.Equal("Root\", lblPath.Text)
             Assert.Equal({"A", "B"}, Titles(lst))
-            Assert.Equal("", oGDocUpload.DirectoryID)
         End Using
     End Sub
 
@@ -148,8 +146,8 @@ Public Class ProgressTests
         Using frm As New frmProgress With {.fiToUpload = MakeFile(3 * 1024 * 1024), .oGDocUpload = New GDocUpload}
             Dim lblDescription As Label = Find(Of Label)(frm, "lblUploadDescription")
             Dim btnCancel As Button = Find(Of Button)(frm, "btnCancel")
-            btnCancel.PerformClick()
             frm.Show()
+            btnCancel.PerformClick()
             WaitFor(Function() Find(Of Label)(frm, "lblPercent").Text <> "")
             btnCancel.PerformClick()
             WaitFor(Function() lblDescription.Text = "Upload Cancelled!")

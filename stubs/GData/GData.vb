@@ -50,11 +50,11 @@ Namespace Google.GData.Client
 
     ' Sign-in stand-in: keeps what it is given and checks nothing.
     Public Class ClientLoginAuthenticator
-        Public ReadOnly Property Username As String
-        Public ReadOnly Property Password As String
+        Private ReadOnly _Username As String
+        Private ReadOnly _Password As String
         Public Sub New(ByVal applicationName As String, ByVal serviceName As String, ByVal username As String, ByVal password As String)
-            Me.Username = username
-            Me.Password = password
+            _Username = username
+            _Password = password
         End Sub
     End Class
 
