@@ -27,6 +27,8 @@ Public Class frmDirectory
         Dim receiveStream As System.IO.Stream = webResponse.GetResponseStream()
         Dim readStream As New System.IO.StreamReader(receiveStream)
         Dim response As String = readStream.ReadToEnd()
+        readStream.Close()
+        webResponse.Close()
     End Sub
 
     Dim AtomEntryStack As Stack(Of Google.GData.Client.AtomEntry) = New Stack(Of Google.GData.Client.AtomEntry)

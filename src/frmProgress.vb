@@ -95,7 +95,7 @@ Public Class frmProgress
         If e.Cancelled Then
             sMessege = "Upload Cancelled!"
         Else
-            sMessege = "Upload Complete!"
+            sMessege = If(ex Is Nothing, "Upload Complete!", "Upload Failed! " & ex.Message)
             btnCancel.Visible = False
             btnDone.Visible = True
 

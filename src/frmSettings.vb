@@ -47,6 +47,7 @@ Public Class frmSettings
             _oGDocUpload = frmDirectory.oGDocUpload
             txtDir.Text = oGDocUpload.DirectoryDescription
         End If
+        frmDirectory.Dispose()
 
     End Sub
 

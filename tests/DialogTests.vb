@@ -127,6 +127,14 @@ Public Class ProgressTests
             btnDone.PerformClick()
             Assert.False(frm.Visible)
         End Using
+
+        ' The chosen folder is gone by the time of the next upload: the form says it failed.
+        Directory.Delete(Path.Combine(sRoot, "B", "Inner"), True)
+        Using frm As New frmProgress With {.fiToUpload = fiFile, .oGDocUpload = oGDocUpload}
+            frm.Show()
+            WaitFor(Function() Find(Of Button)(frm, "btnDone").Visible)
+            Assert.StartsWith("Upload Failed! ", Find(Of Label)(frm, "lblUploadDescription").Text)
+        End Using
     End Sub
 
     <Fact>
