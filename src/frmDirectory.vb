@@ -11,7 +11,7 @@ Public Class frmDirectory
         End Set
     End Property
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDirectory_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim docList As DocumentsFeed = Application_Library.GetCollections(oGDocUpload)
         SetList(docList)
         DisplayFolderPath()
@@ -20,9 +20,7 @@ Public Class frmDirectory
 
     Protected Sub GetCollection()
         Dim url As String = "https://docs.google.com/feeds/default/private/full/-/folder"
-        Dim encoding As New System.Text.UTF8Encoding()
         Dim request As System.Net.WebRequest = System.Net.WebRequest.Create(url)
-        Dim webRequest As System.Net.HttpWebRequest = DirectCast(request, System.Net.HttpWebRequest)
         Dim webResponse As System.Net.HttpWebResponse = DirectCast(request.GetResponse(), System.Net.HttpWebResponse)
         Dim receiveStream As System.IO.Stream = webResponse.GetResponseStream()
         Dim readStream As New System.IO.StreamReader(receiveStream)
@@ -46,14 +44,14 @@ Public Class frmDirectory
         ' SelectedItem is Nothing when nothing is selected, and then the double-click is ignored.
         If gdc IsNot Nothing Then
             ' add to document path for folder
-            oGDocUpload.DirectoryPath.Add(New DirectoryIDName With {.ID = CType(gdc.Entry.Id, Google.GData.Client.AtomBaseLink).AbsoluteUri.Replace("https://docs.google.com/feeds/id/folder%3A", ""), .Name = gdc.Entry.Title.Text})
+            oGDocUpload.DirectoryPath.Add(New DirectoryIDName With {.ID = gdc.Entry.Id.AbsoluteUri.Replace("https://docs.google.com/feeds/id/folder%3A", ""), .Name = gdc.Entry.Title.Text})
             ' The path entry is added before this fetch, so the request goes out with the opened
             ' folder already on oGDocUpload.
             Dim ChildEntries As DocumentsFeed = Application_Library.GetCollections(oGDocUpload)
             ' Appends the folder name and a backslash to the label, so "Root\" becomes
             ' "Root\Reports\" after opening "Reports".
             lblPath.Text &= gdc.Entry.Title.Text & "\"
-            If CType(ChildEntries, AtomFeed).Entries.Count > 0 Then
+            If ChildEntries.Entries.Count > 0 Then
                 SetList(ChildEntries)
             Else
                 ' A folder with no subfolders empties the list, so the parent's folders are not
@@ -70,7 +68,7 @@ Public Class frmDirectory
             Dim docCollection As New GDataCollection(collection)
             lstCollections.Items.Add(docCollection)
             ' if this is the currently selected folder
-            If CType(collection.Id, AtomBaseLink).AbsoluteUri.EndsWith(oGDocUpload.DirectoryID) Then
+            If collection.Id.AbsoluteUri.EndsWith(oGDocUpload.DirectoryID) Then
                 lstCollections.SelectedItem = docCollection
             End If
         Next
