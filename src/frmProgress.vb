@@ -47,8 +47,7 @@ Public Class frmProgress
         ' every 1.5 seconds.
         _DelayUpload.Stop()
 
-        Dim sDirectoryID As String = oGDocUpload.DirectoryID
-        UploadFile(fiToUpload.FullName, Application_Library.GetMIMEType(fiToUpload), fiToUpload.Name, sDirectoryID, oGDocUpload)
+        UploadFile(fiToUpload.FullName, Application_Library.GetMIMEType(fiToUpload), fiToUpload.Name, oGDocUpload.DirectoryID, oGDocUpload)
     End Sub
 
     Dim CredValid As Boolean = False
@@ -87,15 +86,14 @@ Public Class frmProgress
     Public Sub ru_AsyncOperationCompleted(ByVal sender As Object, ByVal e As AsyncOperationCompletedEventArgs)
 
         Dim ex As Exception = e.Error
-        Dim res As Stream = e.ResponseStream
 
-        Dim sMessege As String = ""
+        Dim sMessage As String = ""
         ' Only a cancel keeps the Cancel button; any other outcome swaps in Done and resets the
         ' bar.
         If e.Cancelled Then
-            sMessege = "Upload Cancelled!"
+            sMessage = "Upload Cancelled!"
         Else
-            sMessege = If(ex Is Nothing, "Upload Complete!", "Upload Failed! " & ex.Message)
+            sMessage = If(ex Is Nothing, "Upload Complete!", "Upload Failed! " & ex.Message)
             btnCancel.Visible = False
             btnDone.Visible = True
 
@@ -103,7 +101,7 @@ Public Class frmProgress
             lblPercent.Text = "0 %"
         End If
 
-        lblUploadDescription.Text = sMessege
+        lblUploadDescription.Text = sMessage
 
     End Sub
 

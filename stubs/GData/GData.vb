@@ -2,7 +2,6 @@
 ' src/ calls. Sign-in (ClientLoginAuthenticator) is not rebuilt: it keeps the credentials and lets
 ' the code run.
 Imports System.ComponentModel
-Imports System.IO
 
 Namespace Google.GData.Client
 
@@ -70,7 +69,6 @@ Namespace Google.GData.Client
 
     Public Class AsyncOperationCompletedEventArgs
         Inherits AsyncCompletedEventArgs
-        Public ReadOnly Property ResponseStream As Stream
         Public Sub New(ByVal [error] As Exception, ByVal cancelled As Boolean, ByVal userState As Object)
             MyBase.New([error], cancelled, userState)
         End Sub
